@@ -1,0 +1,4 @@
+Partial Class CableCurrentForm
+    Inherits System.Windows.Forms.Form
+
+End Class

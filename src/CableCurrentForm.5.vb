@@ -1,0 +1,40 @@
+Partial Public Class CableCurrentForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmdVykon_Click(sender As Object, e As EventArgs) Handles CalculateButton.Click
+
+        Try
+            barvatlacitek()
+            CalculateButton.BackColor = Color.Yellow
+
+            ' Cleared first so a failed calculation leaves no old result on screen.
+            ResultLabel.Visible = False
+            ResultLabel.Text = ""
+            PowerInLabel.Visible = False
+            PowerInLabel.Text = ""
+
+            Call CableCalculation.SetPowerFactor()
+            If LoadTypeComboBox.Text = "G" Then
+                Call CableCalculation.PJPTeploG()
+            Else
+                Call CableCalculation.PJPTeplo()
+            End If
+            ' Multiplying by 1 turns the label text into a number; non-numeric text throws and is
+            ' reported by the Catch. Example: (0.6 + 0.3) * 20 = 18.
+            CableCalculation.PermissibleInput = (CableCalculation.PowerFactor + CableCalculation.pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            ' The result never exceeds the allowable current, so (0.9 + 0.3) * 20 = 24 is cut to
+            ' 20.
+            If CableCalculation.PermissibleInput > 1 * AllowableCurrentLabel.Text Then
+                CableCalculation.PermissibleInput = AllowableCurrentLabel.Text
+            End If
+            CableCalculation.PermissibleInput = Format(Val(CableCalculation.PermissibleInput), "0.0")
+            ResultLabel.Text = "Ir = " & CableCalculation.PermissibleInput & " A"
+            TimBar.Enabled = True
+
+        Catch
+            MsgBox("Došlo k neočekávané chybě č. " & Err.Number, MsgBoxStyle.Critical, "Chyba")
+        End Try
+
+    End Sub
+
+End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Results come back only through these public variables, and the Set routines read controls on
-''' frmJK directly. The form must therefore hold its inputs before any of them runs, and a failed
+''' CableCurrentForm directly. The form must therefore hold its inputs before any of them runs, and a failed
 ''' lookup leaves the earlier value in place.
 ''' </summary>
 Module CableCalculation
@@ -388,16 +388,16 @@ L0:
         ' Each line tests exact text, so anything other than "10" to "55" in steps of 5 leaves
         ' pubPJPTeplo at its previous value. Above 30 the value rises by 0.025 per 5 degrees.
         ' Below 30 the steps are uneven: -0.025, -0.05, -0.065, -0.08.
-        If frmJK.cmbTO.Text = "10" Then pubPJPTeplo = -0.08
-        If frmJK.cmbTO.Text = "15" Then pubPJPTeplo = -0.065
-        If frmJK.cmbTO.Text = "20" Then pubPJPTeplo = -0.05
-        If frmJK.cmbTO.Text = "25" Then pubPJPTeplo = -0.025
-        If frmJK.cmbTO.Text = "30" Then pubPJPTeplo = 0
-        If frmJK.cmbTO.Text = "35" Then pubPJPTeplo = 0.025
-        If frmJK.cmbTO.Text = "40" Then pubPJPTeplo = 0.05
-        If frmJK.cmbTO.Text = "45" Then pubPJPTeplo = 0.075
-        If frmJK.cmbTO.Text = "50" Then pubPJPTeplo = 0.1
-        If frmJK.cmbTO.Text = "55" Then pubPJPTeplo = 0.125
+        If CableCurrentForm.cmbTO.Text = "10" Then pubPJPTeplo = -0.08
+        If CableCurrentForm.cmbTO.Text = "15" Then pubPJPTeplo = -0.065
+        If CableCurrentForm.cmbTO.Text = "20" Then pubPJPTeplo = -0.05
+        If CableCurrentForm.cmbTO.Text = "25" Then pubPJPTeplo = -0.025
+        If CableCurrentForm.cmbTO.Text = "30" Then pubPJPTeplo = 0
+        If CableCurrentForm.cmbTO.Text = "35" Then pubPJPTeplo = 0.025
+        If CableCurrentForm.cmbTO.Text = "40" Then pubPJPTeplo = 0.05
+        If CableCurrentForm.cmbTO.Text = "45" Then pubPJPTeplo = 0.075
+        If CableCurrentForm.cmbTO.Text = "50" Then pubPJPTeplo = 0.1
+        If CableCurrentForm.cmbTO.Text = "55" Then pubPJPTeplo = 0.125
 
         Exit Sub
 L0:
@@ -410,16 +410,16 @@ L0:
         On Error GoTo L0
         ' Matches PJPTeplo up to 30 but doubles the slope above it, so 40 gives 0.1 here against
         ' 0.05 there.
-        If frmJK.cmbTO.Text = "10" Then pubPJPTeplo = -0.08
-        If frmJK.cmbTO.Text = "15" Then pubPJPTeplo = -0.065
-        If frmJK.cmbTO.Text = "20" Then pubPJPTeplo = -0.05
-        If frmJK.cmbTO.Text = "25" Then pubPJPTeplo = -0.025
-        If frmJK.cmbTO.Text = "30" Then pubPJPTeplo = 0
-        If frmJK.cmbTO.Text = "35" Then pubPJPTeplo = 0.05
-        If frmJK.cmbTO.Text = "40" Then pubPJPTeplo = 0.1
-        If frmJK.cmbTO.Text = "45" Then pubPJPTeplo = 0.15
-        If frmJK.cmbTO.Text = "50" Then pubPJPTeplo = 0.2
-        If frmJK.cmbTO.Text = "55" Then pubPJPTeplo = 0.25
+        If CableCurrentForm.cmbTO.Text = "10" Then pubPJPTeplo = -0.08
+        If CableCurrentForm.cmbTO.Text = "15" Then pubPJPTeplo = -0.065
+        If CableCurrentForm.cmbTO.Text = "20" Then pubPJPTeplo = -0.05
+        If CableCurrentForm.cmbTO.Text = "25" Then pubPJPTeplo = -0.025
+        If CableCurrentForm.cmbTO.Text = "30" Then pubPJPTeplo = 0
+        If CableCurrentForm.cmbTO.Text = "35" Then pubPJPTeplo = 0.05
+        If CableCurrentForm.cmbTO.Text = "40" Then pubPJPTeplo = 0.1
+        If CableCurrentForm.cmbTO.Text = "45" Then pubPJPTeplo = 0.15
+        If CableCurrentForm.cmbTO.Text = "50" Then pubPJPTeplo = 0.2
+        If CableCurrentForm.cmbTO.Text = "55" Then pubPJPTeplo = 0.25
 
         Exit Sub
 L0:
@@ -589,9 +589,9 @@ L0:
         'pokud mám druhý kroužek je koef 0,81 nebo 0,8
         'pokud mám první kroužek je koef 0,79 nebo 0,8
         On Error GoTo L0
-        Dim pomA As String = frmJK.txtMat.Text
-        Dim pomB As String = frmJK.txtIz.Text
-        Dim pomC As String = frmJK.txtPZV.Text
+        Dim pomA As String = CableCurrentForm.txtMat.Text
+        Dim pomB As String = CableCurrentForm.txtIz.Text
+        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
 
         ' The key is the three text boxes joined, so each must hold a single character for the
         ' four cases to match.
@@ -604,19 +604,19 @@ L0:
                 ' an error, shows the message and leaves GroupingFactorG as it was. The second
                 ' test must come after the first so that above 100 the larger factor wins: 150
                 ' gives 0.9.
-                If frmJK.cmbPR.Text * 1 > 12 Then GroupingFactorG = 0.87
-                If frmJK.cmbPR.Text * 1 > 100 Then GroupingFactorG = 0.9
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 12 Then GroupingFactorG = 0.87
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorG = 0.9
             Case "211"
                 GroupingFactorG = 0.8
             Case "212"
                 GroupingFactorG = 0.81
-                If frmJK.cmbPR.Text * 1 > 20 Then GroupingFactorG = 0.88
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 20 Then GroupingFactorG = 0.88
             Case Else
                 ' Yes gives 1 outright. No falls back to txtPR, which is a different control from
                 ' cmbPR, with 3.5 as the boundary.
                 If vbYes = MsgBox("CGAZ, CGBG, CGNU, CGDU, nebo CGEU - odpovězte ANO" & vbCr & "CGGU, CGSG, CGSU, CGTG, nebo CGTU - odpovězte NE" & vbCr & "(Výpočet neplatí pro CGLG)", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Dotaz") Then
                     GroupingFactorG = 1
-                ElseIf frmJK.txtPR.Text * 1 < 3.5 Then
+                ElseIf CableCurrentForm.txtPR.Text * 1 < 3.5 Then
                     GroupingFactorG = 0.94
                 Else
                     GroupingFactorG = 1
@@ -630,9 +630,9 @@ L0:
 
     Public Sub SetGroupingFactorF1()
         On Error GoTo L0
-        Dim pomA As String = frmJK.txtMat.Text
-        Dim pomB As String = frmJK.txtIz.Text
-        Dim pomC As String = frmJK.txtPZV.Text
+        Dim pomA As String = CableCurrentForm.txtMat.Text
+        Dim pomB As String = CableCurrentForm.txtIz.Text
+        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -641,14 +641,14 @@ L0:
                 GroupingFactorF1 = 0.91
                 ' The order rule of SetGroupingFactorG applies here too: 120 first takes 0.95,
                 ' then 1.
-                If frmJK.cmbPR.Text * 1 > 30 Then GroupingFactorF1 = 0.95
-                If frmJK.cmbPR.Text * 1 > 100 Then GroupingFactorF1 = 1
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 30 Then GroupingFactorF1 = 0.95
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorF1 = 1
             Case "211"
                 GroupingFactorF1 = 0.9
             Case "212"
                 GroupingFactorF1 = 0.91
-                If frmJK.cmbPR.Text * 1 > 40 Then GroupingFactorF1 = 0.95
-                If frmJK.cmbPR.Text * 1 > 160 Then GroupingFactorF1 = 1
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 40 Then GroupingFactorF1 = 0.95
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then GroupingFactorF1 = 1
             Case Else
                 ' Any other combination, including empty boxes, counts as no reduction.
                 GroupingFactorF1 = 1
@@ -661,23 +661,23 @@ L0:
 
     Public Sub SetGroupingFactorF()
         On Error GoTo L0
-        Dim pomA As String = frmJK.txtMat.Text
-        Dim pomB As String = frmJK.txtIz.Text
-        Dim pomC As String = frmJK.txtPZV.Text
+        Dim pomA As String = CableCurrentForm.txtMat.Text
+        Dim pomB As String = CableCurrentForm.txtIz.Text
+        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
                 GroupingFactorF = 0.88
             Case "112"
                 GroupingFactorF = 0.9
-                If frmJK.cmbPR.Text * 1 > 80 Then GroupingFactorF = 0.96
-                If frmJK.cmbPR.Text * 1 > 100 Then GroupingFactorF = 1
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 80 Then GroupingFactorF = 0.96
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorF = 1
             Case "211"
                 GroupingFactorF = 0.9
             Case "212"
                 GroupingFactorF = 0.88
-                If frmJK.cmbPR.Text * 1 > 60 Then GroupingFactorF = 0.94
-                If frmJK.cmbPR.Text * 1 > 160 Then GroupingFactorF = 1
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 60 Then GroupingFactorF = 0.94
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then GroupingFactorF = 1
             Case Else
                 GroupingFactorF = 1
         End Select
@@ -689,9 +689,9 @@ L0:
 
     Public Sub SetInstallationFactor()
         On Error GoTo L0
-        Dim pomA As String = frmJK.txtMat.Text
-        Dim pomB As String = frmJK.txtIz.Text
-        Dim pomC As String = frmJK.txtPZV.Text
+        Dim pomA As String = CableCurrentForm.txtMat.Text
+        Dim pomB As String = CableCurrentForm.txtIz.Text
+        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -715,9 +715,9 @@ L0:
     Public Sub SetInstallationFactorZp()
         'zpřesnění pro Iz >= 37A
         On Error GoTo L0
-        Dim pomA As String = frmJK.txtMat.Text
-        Dim pomB As String = frmJK.txtIz.Text
-        Dim pomC As String = frmJK.txtPZV.Text
+        Dim pomA As String = CableCurrentForm.txtMat.Text
+        Dim pomB As String = CableCurrentForm.txtIz.Text
+        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -734,7 +734,7 @@ L0:
         ' The scaling follows the Select, so it applies to both branches: 0.8 becomes 0.9 and 0.87
         ' becomes about 0.979. The lblIz text must be numeric, or the error path leaves the
         ' unscaled value in place.
-        If frmJK.lblIz.Text * 1 >= 37 Then InstallationFactorKE2733 = InstallationFactorKE2733 * 1.125
+        If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 37 Then InstallationFactorKE2733 = InstallationFactorKE2733 * 1.125
         Exit Sub
 
 L0:
@@ -745,10 +745,10 @@ L0:
     Public Sub SetMaterialFactor()
         On Error GoTo L0
         ' Exact text match, so "01" or " 1" falls through to 1.
-        If frmJK.txtPR.Text = "1" Then MaterialFactor = 0.7
-        If frmJK.txtPR.Text = "2" Then MaterialFactor = 0.7
-        If frmJK.txtPR.Text = "3" Then MaterialFactor = 0.8
-        If frmJK.txtPR.Text <> "1" AndAlso frmJK.txtPR.Text <> "2" AndAlso frmJK.txtPR.Text <> "3" Then MaterialFactor = 1
+        If CableCurrentForm.txtPR.Text = "1" Then MaterialFactor = 0.7
+        If CableCurrentForm.txtPR.Text = "2" Then MaterialFactor = 0.7
+        If CableCurrentForm.txtPR.Text = "3" Then MaterialFactor = 0.8
+        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" Then MaterialFactor = 1
 
         Exit Sub
 L0:
@@ -759,12 +759,12 @@ L0:
     Public Sub SetPowerFactor()
         On Error GoTo L0
         ' Codes 1 to 5 all give 0.9. Any other text, empty included, gives 1.
-        If frmJK.txtPR.Text = "1" Then PowerFactor = 0.9
-        If frmJK.txtPR.Text = "2" Then PowerFactor = 0.9
-        If frmJK.txtPR.Text = "3" Then PowerFactor = 0.9
-        If frmJK.txtPR.Text = "4" Then PowerFactor = 0.9
-        If frmJK.txtPR.Text = "5" Then PowerFactor = 0.9
-        If frmJK.txtPR.Text <> "1" AndAlso frmJK.txtPR.Text <> "2" AndAlso frmJK.txtPR.Text <> "3" AndAlso frmJK.txtPR.Text <> "4" AndAlso frmJK.txtPR.Text <> "5" Then PowerFactor = 1
+        If CableCurrentForm.txtPR.Text = "1" Then PowerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "2" Then PowerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "3" Then PowerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "4" Then PowerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "5" Then PowerFactor = 0.9
+        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" AndAlso CableCurrentForm.txtPR.Text <> "4" AndAlso CableCurrentForm.txtPR.Text <> "5" Then PowerFactor = 1
 
         Exit Sub
 L0:
@@ -775,13 +775,13 @@ L0:
     Public Sub SetIjitFactor()
         On Error GoTo L0
         ' Each branch adds 0.05 at 50 and above, inclusive: 50 with code "1" gives 0.97.
-        Select Case frmJK.txtIz.Text
+        Select Case CableCurrentForm.txtIz.Text
             Case "1"
                 IjitFactor = 0.92
-                If frmJK.lblIz.Text * 1 >= 50 Then IjitFactor = 0.97
+                If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 50 Then IjitFactor = 0.97
             Case Else
                 IjitFactor = 0.95
-                If frmJK.lblIz.Text * 1 >= 50 Then IjitFactor = 1
+                If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 50 Then IjitFactor = 1
         End Select
         Exit Sub
 L0:

@@ -215,7 +215,7 @@ Partial Class CableCurrentForm
         Me.Label12.ForeColor = System.Drawing.Color.DarkBlue
         Me.Label12.Location = New System.Drawing.Point(574, 54)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(38, 20)
+        Me.Label12.Size = New System.Drawing.Size(38, 24)
         Me.Label12.TabIndex = 141
         Me.Label12.Text = "A"
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -227,7 +227,7 @@ Partial Class CableCurrentForm
         Me.AllowableCurrentLabel.ForeColor = System.Drawing.Color.DarkBlue
         Me.AllowableCurrentLabel.Location = New System.Drawing.Point(515, 54)
         Me.AllowableCurrentLabel.Name = "AllowableCurrentLabel"
-        Me.AllowableCurrentLabel.Size = New System.Drawing.Size(62, 20)
+        Me.AllowableCurrentLabel.Size = New System.Drawing.Size(62, 24)
         Me.AllowableCurrentLabel.TabIndex = 140
         Me.AllowableCurrentLabel.Text = "14"
         Me.AllowableCurrentLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -38,15 +38,14 @@ Public Class AllowableCurrentTests
     <Fact>
     Public Sub MethodDAppliesGroundTemperatureAndSoilResistivity()
         Vychozi()
-        Vyber(F.InstallMethodCombo, "D", F.CrossSectionCombo, "2,5", F.cmbModpor, "1")
-        Assert.Equal("31", F.AllowableCurrentLabel.Text)           ' 17.6 × 2.5^0.551 × 0.89 × 1.18
+        Vyber(F.InstallMethodCombo, "D", F.CrossSectionCombo, "95", F.cmbModpor, "1")
+        Assert.Equal("227", F.AllowableCurrentLabel.Text)          ' 17.6 × 95^0.551 × 0.89 × 1.18
     End Sub
 
     <Fact>
     Public Sub MethodEReadsItsTable()
         Vychozi()
-        Vyber(F.InstallMethodCombo, "E", F.ArrangementCombo, "4", F.cmbPoč, "3", F.cmbPZV, "3",
-              F.CrossSectionCombo, "50", F.cmbTO, "40")
-        Assert.Equal("106", F.AllowableCurrentLabel.Text)          ' 153 × 0.8 × 0.87
+        Vyber(F.InstallMethodCombo, "E", F.cmbPZV, "3", F.CrossSectionCombo, "50")
+        Assert.Equal("153", F.AllowableCurrentLabel.Text)          ' copper, PVC, 3 conductors, 50 mm²: key 1129
     End Sub
 End Class

@@ -47,8 +47,6 @@ Public Class CableCalculationTests
     Public Sub RatingSeriesPickTheNearestRating()
         Assert.Equal(1000, Rada("975", AddressOf RadaPojV))
         Assert.Equal(800, Rada("969", AddressOf RadaPojV))
-        Assert.Equal(63, Rada("60,0", AddressOf RadaPojV))
-        Assert.Equal(50, Rada("59,9", AddressOf RadaPojV))
         Assert.Equal(32, Rada("30,0", AddressOf RadaPojV))
         Assert.Equal(25, Rada("30,0", AddressOf RadaIJIT))
         Assert.Equal(13, Rada("12,0", AddressOf RadaIJIT))

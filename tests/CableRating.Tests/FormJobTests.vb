@@ -48,7 +48,7 @@ Public Class FormJobTests
         Vychozi()
         Vyber(F.CrossSectionCombo, "25")
         Assert.Equal({"POZOR!"}, Okna(Sub() Klikni(F.imgNamitka)))
-        Vyber(F.cmbTO, "10")
+        Vyber(F.cmbTO, "25")
         Assert.Equal({"POZOR!", "POZOR!"}, Okna(Sub() Klikni(F.imgNamitka)))
     End Sub
 
@@ -71,6 +71,19 @@ Public Class FormJobTests
         Assert.Equal(vysledek, F.ResultLabel.Text)
         Assert.Equal(proud, F.PowerInLabel.Text)
         Assert.Equal(If(tlacitko = "cmdE2733", {"Dotaz"}, {}), titulky)
+    End Sub
+
+    ' At 1,5 mm² (14 A) gG, gF1 and E27/E33 cut their factor to 93 %, 91 % and 90 %.
+    <Fact>
+    Public Sub SmallCurrentsCutTheFuseFactor()
+        Vychozi()
+        Assert.Equal("14", F.AllowableCurrentLabel.Text)
+        Dim proudy As New List(Of String)
+        For Each tlacitko As Button In {F.cmdgG, F.cmdgF1, F.cmdE2733}
+            Okna(Sub() Klikni(tlacitko), True)
+            proudy.Add(F.PowerInLabel.Text)
+        Next
+        Assert.Equal({"(10,3 A)", "(11,3 A)", "(11,6 A)"}, proudy)
     End Sub
 
     <Fact>

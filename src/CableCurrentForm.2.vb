@@ -48,11 +48,11 @@ Partial Public Class CableCurrentForm
                         Case "222"
                             sngKat = 10.9
                             sngK = 0.605
-                        ' After this message the calculation continues with sngKat and sngK still
-                        ' 0. The formula then yields 0 and the label shows 0 rather than staying
-                        ' empty.
+                        ' After this message the calculation ends, so the label stays empty and
+                        ' shows no 0 A.
                         Case Else
                             MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                            Exit Sub
                     End Select
                 Case Else
                     ' The text is converted with the current culture, so its decimal separator
@@ -86,6 +86,7 @@ Partial Public Class CableCurrentForm
                                 sngK = 0.592
                             Case Else
                                 MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                                Exit Sub
                         End Select
                     Else                      '----------------------- A2.1 (A2K)
                         Select Case strKat
@@ -115,6 +116,7 @@ Partial Public Class CableCurrentForm
                                 sngK = 0.605
                             Case Else
                                 MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                                Exit Sub
                         End Select
 
                     End If
@@ -207,6 +209,7 @@ Partial Public Class CableCurrentForm
                             sngK = 0.63
                         Case Else
                             MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                            Exit Sub
                     End Select
                 ' Every method text other than "B1", including an empty one, uses this table.
                 Case Else
@@ -237,6 +240,7 @@ Partial Public Class CableCurrentForm
                             sngK = 0.605
                         Case Else
                             MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                            Exit Sub
                     End Select
             End Select
 
@@ -314,6 +318,7 @@ Partial Public Class CableCurrentForm
                         sngK = 0.625
                     Case Else
                         MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                        Exit Sub
                 End Select
             Else                                       '---------------- PR nad 6,5 --------------
                 Select Case strKat
@@ -343,6 +348,7 @@ Partial Public Class CableCurrentForm
                         sngK = 0.639
                     Case Else
                         MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                        Exit Sub
                 End Select
             End If
 
@@ -427,6 +433,7 @@ Partial Public Class CableCurrentForm
                     sngK = 0.551
                 Case Else
                     MsgBox("Došlo k neočekávané chybě.", MsgBoxStyle.Critical, "Chyba")
+                    Exit Sub
             End Select
 
             sngIzpr = sngKat * (CrossSectionCombo.Text * 1) ^ sngK

@@ -369,10 +369,10 @@ Partial Public Class CableCurrentForm
                     Iz = 171
                 Case Is = "13211"
                     Iz = 207
-                ' After this message the method continues with Iz still 0, so the label shows 0
-                ' whatever the factors are.
+                ' After this message the method ends, so the label stays empty and shows no 0 A.
                 Case Else
                     MsgBox("Došlo k neočekávané chybě.", vbCritical, "Chyba")
+                    Exit Sub
             End Select
 
             ' kp is copied out before TeploVzduch runs, because both steps are read back through

@@ -20,10 +20,10 @@ Partial Public Class CableCurrentForm
                 Call CableCalculation.PJPTeplo()
             End If
             ' Multiplying by 1 turns the label text into a number; non-numeric text throws and is
-            ' reported by the Catch. Example: (0.6 + 0.3) * 20 = 18.
+            ' reported by the Catch. pubPJPTeplo is an offset from the 30 °C reference (0 there),
+            ' so it is added: at 40 °C (0.9 + 0.05) * 20 = 19.
             CableCalculation.PermissibleInput = (CableCalculation.PowerFactor + CableCalculation.pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
-            ' The result never exceeds the allowable current, so (0.9 + 0.3) * 20 = 24 is cut to
-            ' 20.
+            ' The result never exceeds the allowable current, so (1 + 0.1) * 20 = 22 is cut to 20.
             If CableCalculation.PermissibleInput > 1 * AllowableCurrentLabel.Text Then
                 CableCalculation.PermissibleInput = AllowableCurrentLabel.Text
             End If

@@ -1,4 +1,0 @@
-Partial Class CableCurrentForm
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -76,13 +76,13 @@ Public Partial Class CableCurrentForm
     Friend WithEvents Panel1 As Panel
     Friend WithEvents Bar As ProgressBar
     Friend WithEvents MenuStrip1 As MenuStrip
-    Friend WithEvents DataToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuPomoc As ToolStripMenuItem
     Friend WithEvents mnuUloz As ToolStripMenuItem
     Friend WithEvents mnuPrumer As ToolStripMenuItem
     Friend WithEvents mnuUsporadani As ToolStripMenuItem
     Friend WithEvents mnuCSN As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents mnuLicence As ToolStripMenuItem
     Friend WithEvents mnuZavri As ToolStripMenuItem
     Private ctrl As Control
 End Class

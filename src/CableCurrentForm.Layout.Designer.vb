@@ -62,13 +62,13 @@ Partial Class CableCurrentForm
         Me.imgUSP = New System.Windows.Forms.PictureBox()
         Me.imgIz = New System.Windows.Forms.PictureBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.DataToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuPomoc = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUloz = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPrumer = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUsporadani = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCSN = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuLicence = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuZavri = New System.Windows.Forms.ToolStripMenuItem()
         CType(Me.imgSCHR, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.imgZem, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -661,19 +661,19 @@ Partial Class CableCurrentForm
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DataToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPomoc})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(687, 24)
         Me.MenuStrip1.TabIndex = 158
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'DataToolStripMenuItem
+        'mnuPomoc
         '
-        Me.DataToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUloz, Me.mnuPrumer, Me.mnuUsporadani, Me.mnuCSN, Me.ToolStripSeparator1, Me.ToolStripMenuItem1, Me.mnuZavri})
-        Me.DataToolStripMenuItem.Name = "DataToolStripMenuItem"
-        Me.DataToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
-        Me.DataToolStripMenuItem.Text = "Pomoc"
+        Me.mnuPomoc.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUloz, Me.mnuPrumer, Me.mnuUsporadani, Me.mnuCSN, Me.ToolStripSeparator1, Me.mnuLicence, Me.mnuZavri})
+        Me.mnuPomoc.Name = "mnuPomoc"
+        Me.mnuPomoc.Size = New System.Drawing.Size(57, 20)
+        Me.mnuPomoc.Text = "Pomoc"
         '
         'mnuUloz
         '
@@ -704,11 +704,11 @@ Partial Class CableCurrentForm
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(240, 6)
         '
-        'ToolStripMenuItem1
+        'mnuLicence
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(243, 22)
-        Me.ToolStripMenuItem1.Text = "Licence"
+        Me.mnuLicence.Name = "mnuLicence"
+        Me.mnuLicence.Size = New System.Drawing.Size(243, 22)
+        Me.mnuLicence.Text = "Licence"
         '
         'mnuZavri
         '

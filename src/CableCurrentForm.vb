@@ -27,7 +27,7 @@ Partial Public Class CableCurrentForm
     ''' <summary>
     ''' This text is repeated in imgUSP_Click, so both copies must be kept in sync.
     ''' </summary>
-    Private Sub mnuGreenoradani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUsporadani.Click
+    Private Sub mnuUsporadani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUsporadani.Click
         MsgBox("1 - Svazek ve vzduchu, na povrchu, zapuštěný nebo uzavřený (uložení A, B, C, D, E)" & vbNewLine & _
         vbNewLine & _
         "2 - Jednoduchá vrstva na stěně, podlaze nebo na neperforované lávce (uložení C)" & vbNewLine & _
@@ -58,12 +58,12 @@ Partial Public Class CableCurrentForm
     ''' Any key pressed in this combo resets it to A2 and the method code to 2. Typed text therefore
     ''' never reaches the checks, and the text/code pair stays consistent with the list position.
     ''' </summary>
-    Private Sub cmbUloz_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles InstallMethodCombo.KeyUp
+    Private Sub InstallMethodCombo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles InstallMethodCombo.KeyUp
         InstallMethodCombo.Text = "A2"
         txtUloz.Text = "2"
     End Sub
 
-    Private Sub cmbUloz_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallMethodCombo.SelectedIndexChanged
+    Private Sub InstallMethodCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallMethodCombo.SelectedIndexChanged
         ' txtUloz holds the 1-based list position of the installation method. The rules here treat
         ' 6 as D and 7 as E, so the order of the list items must not change.
         txtUloz.Text = InstallMethodCombo.SelectedIndex + 1
@@ -119,12 +119,12 @@ Partial Public Class CableCurrentForm
         Vypocti()
     End Sub
 
-    Private Sub cmbPR_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CrossSectionCombo.KeyUp
+    Private Sub CrossSectionCombo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CrossSectionCombo.KeyUp
         CrossSectionCombo.Text = "1,5"
         txtPR.Text = "1"
     End Sub
 
-    Private Sub cmbPR_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrossSectionCombo.SelectedIndexChanged
+    Private Sub CrossSectionCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrossSectionCombo.SelectedIndexChanged
         txtPR.Text = CrossSectionCombo.SelectedIndex + 1
 
         Vypocti()
@@ -149,11 +149,11 @@ Partial Public Class CableCurrentForm
         Vypocti()
     End Sub
 
-    Private Sub cmbUSP_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ArrangementCombo.KeyUp
+    Private Sub ArrangementCombo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ArrangementCombo.KeyUp
         ArrangementCombo.Text = "1"
     End Sub
 
-    Private Sub cmbUSP_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangementCombo.SelectedIndexChanged
+    Private Sub ArrangementCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangementCombo.SelectedIndexChanged
         Vypocti()
     End Sub
 
@@ -179,7 +179,7 @@ Partial Public Class CableCurrentForm
             ResultLabel.Text = ""
             PowerInLabel.Visible = False
             ' The icon is hidden first and shown again if any rule below matches, so the rules act
-            ' as a logical OR. They must stay identical to the ones in PictureBox1_Click.
+            ' as a logical OR. They must stay identical to the ones in imgNamitka_Click.
             imgNamitka.Visible = False
 
             ' The multiplication by 1 forces the text to be converted to a number. txtPR holds a
@@ -222,7 +222,7 @@ Partial Public Class CableCurrentForm
         If LoadTypeComboBox.Text = "G" And InstallMethodCombo.Text <> "E" Then
             MsgBox("Pokud zvolíte izolaci pláště G (gumu), pak lze zvolit jen uložení E a materiál jádra měď.", vbExclamation, "Porzor")
             ' The combo text and its code are set together. Code 7 is E and matches the position
-            ' used by cmbUloz_SelectedIndexChanged.
+            ' used by InstallMethodCombo_SelectedIndexChanged.
             InstallMethodCombo.Text = "E"
             txtUloz.Text = "7"
         ElseIf LoadTypeComboBox.Text = "G" And cmbMat.Text <> "měď" Then
@@ -322,7 +322,7 @@ Partial Public Class CableCurrentForm
     End Sub
 
     ''' <summary>
-    ''' This text is repeated in mnuGreenoradani_Click, so both copies must be kept in sync.
+    ''' This text is repeated in mnuUsporadani_Click, so both copies must be kept in sync.
     ''' </summary>
     Private Sub imgUSP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgUSP.Click
         MsgBox("1 - Svazek ve vzduchu, na povrchu, zapuštěný nebo uzavřený (uložení A, B, C, D, E)" & vbNewLine & _
@@ -347,7 +347,7 @@ Partial Public Class CableCurrentForm
     ''' These conditions repeat the warning rules in Vypocti. Each rule that matches shows its own
     ''' message box, so several can appear one after another.
     ''' </summary>
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgNamitka.Click
+    Private Sub imgNamitka_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgNamitka.Click
 
         If 1 * txtPR.Text > 5.5 And cmbPZV.Text = "2" And cmbMat.Text = "měď" Then
             MsgBox("Průřez nad 10 mm2 mědi a jen dva zatížené vodiče." & vbNewLine & _

@@ -122,7 +122,7 @@ Public Class FormJobTests
 
     <Fact>
     Public Sub MenuShowsTheLicenceOwnerAndCloses()
-        Assert.Equal({"Vlastník licence"}, Okna(Sub() Klikni(F.ToolStripMenuItem1)))
+        Assert.Equal({"Vlastník licence"}, Okna(Sub() Klikni(F.mnuLicence)))
         Dim formular As New CableCurrentForm()
         Okna(Sub() Klikni(formular.mnuZavri))
         Assert.True(formular.IsDisposed)

@@ -591,7 +591,7 @@ L0:
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
+        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         ' The key is the three text boxes joined, so each must hold a single character for the
         ' four cases to match.
@@ -600,7 +600,7 @@ L0:
                 GroupingFactorG = 0.79
             Case "112"
                 GroupingFactorG = 0.81
-                ' The multiplication converts the cmbPR text to a number. Non-numeric text raises
+                ' The multiplication converts the CrossSectionCombo text to a number. Non-numeric text raises
                 ' an error, shows the message and leaves GroupingFactorG as it was. The second
                 ' test must come after the first so that above 100 the larger factor wins: 150
                 ' gives 0.9.
@@ -613,7 +613,7 @@ L0:
                 If CableCurrentForm.CrossSectionCombo.Text * 1 > 20 Then GroupingFactorG = 0.88
             Case Else
                 ' Yes gives 1 outright. No falls back to txtPR, which is a different control from
-                ' cmbPR, with 3.5 as the boundary.
+                ' CrossSectionCombo, with 3.5 as the boundary.
                 If vbYes = MsgBox("CGAZ, CGBG, CGNU, CGDU, nebo CGEU - odpovězte ANO" & vbCr & "CGGU, CGSG, CGSU, CGTG, nebo CGTU - odpovězte NE" & vbCr & "(Výpočet neplatí pro CGLG)", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Dotaz") Then
                     GroupingFactorG = 1
                 ElseIf CableCurrentForm.txtPR.Text * 1 < 3.5 Then
@@ -632,7 +632,7 @@ L0:
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
+        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -663,7 +663,7 @@ L0:
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
+        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -691,7 +691,7 @@ L0:
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
+        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -717,7 +717,7 @@ L0:
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.ConductorCountTextBox.Text
+        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
@@ -732,7 +732,7 @@ L0:
                 InstallationFactorKE2733 = 0.87
         End Select
         ' The scaling follows the Select, so it applies to both branches: 0.8 becomes 0.9 and 0.87
-        ' becomes about 0.979. The lblIz text must be numeric, or the error path leaves the
+        ' becomes about 0.979. The AllowableCurrentLabel text must be numeric, or the error path leaves the
         ' unscaled value in place.
         If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 37 Then InstallationFactorKE2733 = InstallationFactorKE2733 * 1.125
         Exit Sub

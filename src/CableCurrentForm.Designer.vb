@@ -48,7 +48,7 @@ Public Partial Class CableCurrentForm
     Friend WithEvents Label9 As Label
     Friend WithEvents txtTO As TextBox
     Friend WithEvents txtPR As TextBox
-    Friend WithEvents ConductorCountTextBox As TextBox
+    Friend WithEvents txtPZV As TextBox
     Friend WithEvents txtIz As TextBox
     Friend WithEvents Label8 As Label
     Friend WithEvents Label7 As Label
@@ -62,11 +62,11 @@ Public Partial Class CableCurrentForm
     Friend WithEvents Label4 As Label
     Friend WithEvents cmbPZV As ComboBox
     Friend WithEvents Label3 As Label
-    Friend WithEvents LoadTypeComboBox As ComboBox
+    Friend WithEvents cmbIz As ComboBox
     Friend WithEvents Label2 As Label
     Friend WithEvents cmbMat As ComboBox
     Friend WithEvents Label1 As Label
-    Friend WithEvents CalculateButton As Button
+    Friend WithEvents cmdVykon As Button
     Friend WithEvents cmdIJITM As Button
     Friend WithEvents cmdE2733 As Button
     Friend WithEvents cmdgF As Button

@@ -13,7 +13,7 @@ Partial Public Class CableCurrentForm
         cmdE2733.BackColor = Color.SkyBlue
         cmdIJIT.BackColor = Color.SkyBlue
         cmdIJITM.BackColor = Color.SkyBlue
-        CalculateButton.BackColor = Color.SkyBlue
+        cmdVykon.BackColor = Color.SkyBlue
     End Sub
 
     Private Sub cmdE2733_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdE2733.Click
@@ -123,7 +123,7 @@ Partial Public Class CableCurrentForm
             If 1 * AllowableCurrentLabel.Text <= 18 Then GroupingFactorG = GroupingFactorG * 0.93
             ' Insulation "G" takes its temperature factor from PJPTeploG; every other insulation
             ' uses PJPTeplo.
-            If LoadTypeComboBox.Text = "G" Then
+            If cmbIz.Text = "G" Then
                 Call PJPTeploG()
             Else
                 Call PJPTeplo()
@@ -177,7 +177,7 @@ Partial Public Class CableCurrentForm
             ' The motor starter branch shows the capped current itself as Ir. There is no Rada
             ' lookup, and PowerInLabel stays empty and hidden.
             Call SetMaterialFactor()
-            If LoadTypeComboBox.Text = "G" Then
+            If cmbIz.Text = "G" Then
                 Call PJPTeploG()
             Else
                 Call PJPTeplo()
@@ -324,7 +324,7 @@ Chyba:
             ' leaving only one button yellow, so changing the highlight colour breaks this text.
             If cmdIJIT.BackColor = Color.Yellow Then ConsString = "Instalační jistič"
             If cmdIJITM.BackColor = Color.Yellow Then ConsString = "Motorový spouštěč"
-            If CalculateButton.BackColor = Color.Yellow Then ConsString = "Výkonový jistič"
+            If cmdVykon.BackColor = Color.Yellow Then ConsString = "Výkonový jistič"
             If cmdgG.BackColor = Color.Yellow Then ConsString = "Pojistka gG"
             If cmdgF.BackColor = Color.Yellow Then ConsString = "Pojistka gF"
             If cmdgF1.BackColor = Color.Yellow Then ConsString = "Pojistka gF1"
@@ -342,7 +342,7 @@ Chyba:
             ' Pistky is still empty at this point, so its last term adds only a newline.
             Pistky = "Uložení: " & InstallMethodCombo.Text & MOPOR & vbNewLine & _
                 "Materiál jader: " & cmbMat.Text & vbNewLine & _
-                "Izolace pláště: " & LoadTypeComboBox.Text & vbNewLine & _
+                "Izolace pláště: " & cmbIz.Text & vbNewLine & _
                 "Počet zatížených vodičů: " & cmbPZV.Text & vbNewLine & _
                 "Průřez vodičů: " & CrossSectionCombo.Text & " mm2" & vbNewLine & _
                 "Teplota okolí: " & cmbTO.Text & " °C" & vbNewLine & _

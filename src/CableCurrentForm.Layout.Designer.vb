@@ -28,7 +28,7 @@ Partial Class CableCurrentForm
         Me.Label9 = New System.Windows.Forms.Label()
         Me.txtTO = New System.Windows.Forms.TextBox()
         Me.txtPR = New System.Windows.Forms.TextBox()
-        Me.ConductorCountTextBox = New System.Windows.Forms.TextBox()
+        Me.txtPZV = New System.Windows.Forms.TextBox()
         Me.txtIz = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -42,11 +42,11 @@ Partial Class CableCurrentForm
         Me.Label4 = New System.Windows.Forms.Label()
         Me.cmbPZV = New System.Windows.Forms.ComboBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.LoadTypeComboBox = New System.Windows.Forms.ComboBox()
+        Me.cmbIz = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cmbMat = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.CalculateButton = New System.Windows.Forms.Button()
+        Me.cmdVykon = New System.Windows.Forms.Button()
         Me.cmdIJITM = New System.Windows.Forms.Button()
         Me.cmdE2733 = New System.Windows.Forms.Button()
         Me.cmdgF = New System.Windows.Forms.Button()
@@ -274,15 +274,15 @@ Partial Class CableCurrentForm
         Me.txtPR.Text = "1"
         Me.txtPR.Visible = False
         '
-        'ConductorCountTextBox
+        'txtPZV
         '
-        Me.ConductorCountTextBox.ForeColor = System.Drawing.Color.DarkBlue
-        Me.ConductorCountTextBox.Location = New System.Drawing.Point(146, 166)
-        Me.ConductorCountTextBox.Name = "ConductorCountTextBox"
-        Me.ConductorCountTextBox.Size = New System.Drawing.Size(46, 20)
-        Me.ConductorCountTextBox.TabIndex = 135
-        Me.ConductorCountTextBox.Text = "1"
-        Me.ConductorCountTextBox.Visible = False
+        Me.txtPZV.ForeColor = System.Drawing.Color.DarkBlue
+        Me.txtPZV.Location = New System.Drawing.Point(146, 166)
+        Me.txtPZV.Name = "txtPZV"
+        Me.txtPZV.Size = New System.Drawing.Size(46, 20)
+        Me.txtPZV.TabIndex = 135
+        Me.txtPZV.Text = "1"
+        Me.txtPZV.Visible = False
         '
         'txtIz
         '
@@ -436,17 +436,17 @@ Partial Class CableCurrentForm
         Me.Label3.TabIndex = 127
         Me.Label3.Text = "Počet zatíž. vodičů:"
         '
-        'LoadTypeComboBox
+        'cmbIz
         '
-        Me.LoadTypeComboBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.LoadTypeComboBox.ForeColor = System.Drawing.Color.DarkBlue
-        Me.LoadTypeComboBox.FormattingEnabled = True
-        Me.LoadTypeComboBox.Items.AddRange(New Object() {"PVC", "XLPE", "EPR", "G"})
-        Me.LoadTypeComboBox.Location = New System.Drawing.Point(198, 123)
-        Me.LoadTypeComboBox.Name = "LoadTypeComboBox"
-        Me.LoadTypeComboBox.Size = New System.Drawing.Size(96, 28)
-        Me.LoadTypeComboBox.TabIndex = 105
-        Me.LoadTypeComboBox.Text = "PVC"
+        Me.cmbIz.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cmbIz.ForeColor = System.Drawing.Color.DarkBlue
+        Me.cmbIz.FormattingEnabled = True
+        Me.cmbIz.Items.AddRange(New Object() {"PVC", "XLPE", "EPR", "G"})
+        Me.cmbIz.Location = New System.Drawing.Point(198, 123)
+        Me.cmbIz.Name = "cmbIz"
+        Me.cmbIz.Size = New System.Drawing.Size(96, 28)
+        Me.cmbIz.TabIndex = 105
+        Me.cmbIz.Text = "PVC"
         '
         'Label2
         '
@@ -484,18 +484,18 @@ Partial Class CableCurrentForm
         Me.Label1.TabIndex = 125
         Me.Label1.Text = "Materiál jader:"
         '
-        'CalculateButton
+        'cmdVykon
         '
-        Me.CalculateButton.BackColor = System.Drawing.Color.SkyBlue
-        Me.CalculateButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.CalculateButton.ForeColor = System.Drawing.Color.DarkBlue
-        Me.CalculateButton.Location = New System.Drawing.Point(363, 163)
-        Me.CalculateButton.Name = "CalculateButton"
-        Me.CalculateButton.Size = New System.Drawing.Size(153, 34)
-        Me.CalculateButton.TabIndex = 115
-        Me.CalculateButton.Tag = "vvv"
-        Me.CalculateButton.Text = "Výkonové jističe"
-        Me.CalculateButton.UseVisualStyleBackColor = False
+        Me.cmdVykon.BackColor = System.Drawing.Color.SkyBlue
+        Me.cmdVykon.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cmdVykon.ForeColor = System.Drawing.Color.DarkBlue
+        Me.cmdVykon.Location = New System.Drawing.Point(363, 163)
+        Me.cmdVykon.Name = "cmdVykon"
+        Me.cmdVykon.Size = New System.Drawing.Size(153, 34)
+        Me.cmdVykon.TabIndex = 115
+        Me.cmdVykon.Tag = "vvv"
+        Me.cmdVykon.Text = "Výkonové jističe"
+        Me.cmdVykon.UseVisualStyleBackColor = False
         '
         'cmdIJITM
         '
@@ -745,7 +745,7 @@ Partial Class CableCurrentForm
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.txtTO)
         Me.Controls.Add(Me.txtPR)
-        Me.Controls.Add(Me.ConductorCountTextBox)
+        Me.Controls.Add(Me.txtPZV)
         Me.Controls.Add(Me.txtIz)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Label7)
@@ -759,11 +759,11 @@ Partial Class CableCurrentForm
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.cmbPZV)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.LoadTypeComboBox)
+        Me.Controls.Add(Me.cmbIz)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.cmbMat)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.CalculateButton)
+        Me.Controls.Add(Me.cmdVykon)
         Me.Controls.Add(Me.cmdIJITM)
         Me.Controls.Add(Me.cmdE2733)
         Me.Controls.Add(Me.cmdgF)

@@ -5,7 +5,7 @@ Partial Public Class CableCurrentForm
     ''' Looks up the base current for the chosen material, insulation, number of loaded conductors
     ''' and cross-section index. It multiplies that by the arrangement and ambient-temperature
     ''' factors and shows the whole-ampere result. It also enables or disables the protection-device
-    ''' buttons and CalculateButton for the selected insulation.
+    ''' buttons and cmdVykon for the selected insulation.
     ''' </summary>
     Private Sub VypoctiE()
         Try
@@ -21,7 +21,7 @@ Partial Public Class CableCurrentForm
             AllowableCurrentLabel.Text = ""
 
             'Pro izolaci G lze zvolit jen měď jako materiál jader a jen do průřezu 95 mm2.
-            If LoadTypeComboBox.Text = "G" And 1 * cmbTO.Text < 30 Or LoadTypeComboBox.Text = "XLPE" Or LoadTypeComboBox.Text = "EPR" Then
+            If cmbIz.Text = "G" And 1 * cmbTO.Text < 30 Or cmbIz.Text = "XLPE" Or cmbIz.Text = "EPR" Then
                 ' This branch runs for G with cmbTO below 30, and for XLPE or EPR at any cmbTO
                 ' value, because And binds tighter than Or. cmbTO.Text * 1 is always evaluated, so
                 ' non-numeric text throws.
@@ -31,7 +31,7 @@ Partial Public Class CableCurrentForm
                 cmdE2733.Enabled = False
                 cmdIJIT.Enabled = False
                 cmdIJITM.Enabled = False
-                CalculateButton.Enabled = False
+                cmdVykon.Enabled = False
             Else
                 cmdgG.Enabled = True
                 cmdgF1.Enabled = True
@@ -39,14 +39,14 @@ Partial Public Class CableCurrentForm
                 cmdE2733.Enabled = True
                 cmdIJIT.Enabled = True
                 cmdIJITM.Enabled = True
-                CalculateButton.Enabled = True
+                cmdVykon.Enabled = True
             End If
 
             ' txtPR holds a cross-section index, not mm2. Anything above 11 is rejected, and index
             ' 11 matches the 95 entry in CrossSectionCombo. VB's And does not short-circuit, so
             ' txtPR.Text * 1 is evaluated for every insulation type. Empty or non-numeric text
             ' throws and ends in the Catch.
-            If LoadTypeComboBox.Text = "G" And txtPR.Text * 1 > 11.5 Then
+            If cmbIz.Text = "G" And txtPR.Text * 1 > 11.5 Then
                 MsgBox("Pro izolaci G lze zvolit průřez jen do 95 mm2.", vbExclamation, "Informace")
                 txtPR.Text = "11"
                 CrossSectionCombo.Text = "95"
@@ -54,7 +54,7 @@ Partial Public Class CableCurrentForm
 
             ' Both G checks run before the key is built, so the lookup uses the forced copper code
             ' "1" and index 11 rather than the rejected input.
-            If LoadTypeComboBox.Text = "G" And cmbMat.Text = "hliník" Then
+            If cmbIz.Text = "G" And cmbMat.Text = "hliník" Then
                 MsgBox("Pro izolaci G lze zvolit jen měď jako materiál jader.", vbExclamation, "Informace")
                 cmbMat.Text = "měď"
                 txtMat.Text = "1"
@@ -64,7 +64,7 @@ Partial Public Class CableCurrentForm
             ' cross-section index, all joined as text. For example, "1" & "2" & "1" & "10" gives
             ' "12110", which maps to 289. The key can only be split one way if the first three
             ' fields are each a single character. The index may have one or two digits.
-            inKodIz = txtMat.Text & txtIz.Text & ConductorCountTextBox.Text & txtPR.Text
+            inKodIz = txtMat.Text & txtIz.Text & txtPZV.Text & txtPR.Text
 
             Select Case inKodIz
                 Case Is = "1111"

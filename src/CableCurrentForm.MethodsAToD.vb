@@ -17,7 +17,7 @@ Partial Public Class CableCurrentForm
             ' The key joins three single-character codes, for example "1" & "2" & "1" = "121".
             ' Only the digits 1 and 2 in each place match a table row. A blank or longer field
             ' never matches.
-            strKat = txtMat.Text & txtIz.Text & ConductorCountTextBox.Text
+            strKat = txtMat.Text & txtIz.Text & txtPZV.Text
 
             ' Only "A1" selects its own table. Any other text, including an empty combo, falls
             ' through to the A2 tables.
@@ -178,7 +178,7 @@ Partial Public Class CableCurrentForm
         Try
             AllowableCurrentLabel.Text = ""
 
-            strKat = txtMat.Text & txtIz.Text & ConductorCountTextBox.Text
+            strKat = txtMat.Text & txtIz.Text & txtPZV.Text
 
             Select Case InstallMethodCombo.Text              '---------------- UKLADANI (ODSTUPNOVANI) -------------
                 Case "B1"
@@ -286,7 +286,7 @@ Partial Public Class CableCurrentForm
         Try
             AllowableCurrentLabel.Text = ""
 
-            strKat = txtMat.Text & txtIz.Text & ConductorCountTextBox.Text
+            strKat = txtMat.Text & txtIz.Text & txtPZV.Text
 
             ' The limit is exclusive: exactly 6.5 already uses the second table. Only 15 and 0.625
             ' for "111" are the same in both tables.
@@ -403,7 +403,7 @@ Partial Public Class CableCurrentForm
 
             AllowableCurrentLabel.Text = ""
 
-            strKat = txtMat.Text & txtIz.Text & ConductorCountTextBox.Text
+            strKat = txtMat.Text & txtIz.Text & txtPZV.Text
 
             ' D has a single table, chosen by the key alone.
             Select Case strKat                       'TEPELNÝ ODPOR IZOLACE (TEPLOTA 20 ° C)

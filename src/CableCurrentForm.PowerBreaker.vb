@@ -1,11 +1,11 @@
 Partial Public Class CableCurrentForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdVykon_Click(sender As Object, e As EventArgs) Handles CalculateButton.Click
+    Private Sub cmdVykon_Click(sender As Object, e As EventArgs) Handles cmdVykon.Click
 
         Try
             barvatlacitek()
-            CalculateButton.BackColor = Color.Yellow
+            cmdVykon.BackColor = Color.Yellow
 
             ' Cleared first so a failed calculation leaves no old result on screen.
             ResultLabel.Visible = False
@@ -14,7 +14,7 @@ Partial Public Class CableCurrentForm
             PowerInLabel.Text = ""
 
             Call CableCalculation.SetPowerFactor()
-            If LoadTypeComboBox.Text = "G" Then
+            If cmbIz.Text = "G" Then
                 Call CableCalculation.PJPTeploG()
             Else
                 Call CableCalculation.PJPTeplo()

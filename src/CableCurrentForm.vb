@@ -87,20 +87,20 @@ Partial Public Class CableCurrentForm
     End Sub
 
 
-    Private Sub cmbIz_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoadTypeComboBox.KeyUp
-        LoadTypeComboBox.Text = "PVC"
+    Private Sub cmbIz_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbIz.KeyUp
+        cmbIz.Text = "PVC"
         txtIz.Text = "1"
     End Sub
 
-    Private Sub cmbIz_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadTypeComboBox.SelectedIndexChanged
+    Private Sub cmbIz_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbIz.SelectedIndexChanged
         ' XLPE and EPR share code 2. Any other text leaves txtIz unchanged.
-        If LoadTypeComboBox.Text = "PVC" Then
+        If cmbIz.Text = "PVC" Then
             txtIz.Text = "1"
-        ElseIf LoadTypeComboBox.Text = "XLPE" Then
+        ElseIf cmbIz.Text = "XLPE" Then
             txtIz.Text = "2"
-        ElseIf LoadTypeComboBox.Text = "EPR" Then
+        ElseIf cmbIz.Text = "EPR" Then
             txtIz.Text = "2"
-        ElseIf LoadTypeComboBox.Text = "G" Then
+        ElseIf cmbIz.Text = "G" Then
             txtIz.Text = "3"
         End If
 
@@ -109,12 +109,12 @@ Partial Public Class CableCurrentForm
 
     Private Sub cmbPZV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPZV.KeyUp
         cmbPZV.Text = "2"
-        ConductorCountTextBox.Text = "1"
+        txtPZV.Text = "1"
     End Sub
 
     Private Sub cmbPZV_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPZV.SelectedIndexChanged
         ' This is the same 1-based list-position convention as the other hidden code boxes.
-        ConductorCountTextBox.Text = cmbPZV.SelectedIndex + 1
+        txtPZV.Text = cmbPZV.SelectedIndex + 1
 
         Vypocti()
     End Sub
@@ -219,13 +219,13 @@ Partial Public Class CableCurrentForm
     ''' method and the wrong material needs two passes.
     ''' </summary>
     Private Sub kontrola()
-        If LoadTypeComboBox.Text = "G" And InstallMethodCombo.Text <> "E" Then
+        If cmbIz.Text = "G" And InstallMethodCombo.Text <> "E" Then
             MsgBox("Pokud zvolíte izolaci pláště G (gumu), pak lze zvolit jen uložení E a materiál jádra měď.", vbExclamation, "Porzor")
             ' The combo text and its code are set together. Code 7 is E and matches the position
             ' used by InstallMethodCombo_SelectedIndexChanged.
             InstallMethodCombo.Text = "E"
             txtUloz.Text = "7"
-        ElseIf LoadTypeComboBox.Text = "G" And cmbMat.Text <> "měď" Then
+        ElseIf cmbIz.Text = "G" And cmbMat.Text <> "měď" Then
             MsgBox("Pokud zvolíte izolaci pláště G (gumu), pak lze zvolit jen uložení E a materiál jádra měď.", vbExclamation, "Porzor")
             cmbMat.Text = "měď"
             txtMat.Text = "1"
@@ -261,14 +261,14 @@ Partial Public Class CableCurrentForm
             ElseIf InstallMethodCombo.Text = "D" And ArrangementCombo.Text <> "1" Then
                 MsgBox("Pokud zvolíte uložení D, pak lze zadat jen uspořádání 1.", vbExclamation, "Porzor")
                 ArrangementCombo.Text = "1"
-            ElseIf LoadTypeComboBox.Text = "XLPE" Or LoadTypeComboBox.Text = "EPR" Then
+            ElseIf cmbIz.Text = "XLPE" Or cmbIz.Text = "EPR" Then
                 cmdgG.Enabled = False
                 cmdgF1.Enabled = False
                 cmdgF.Enabled = False
                 cmdE2733.Enabled = False
                 cmdIJIT.Enabled = False
                 cmdIJITM.Enabled = False
-                CalculateButton.Enabled = False
+                cmdVykon.Enabled = False
             Else
                 cmdgG.Enabled = True
                 cmdgF1.Enabled = True
@@ -276,7 +276,7 @@ Partial Public Class CableCurrentForm
                 cmdE2733.Enabled = True
                 cmdIJIT.Enabled = True
                 cmdIJITM.Enabled = True
-                CalculateButton.Enabled = True
+                cmdVykon.Enabled = True
             End If
         End If
 
@@ -287,7 +287,7 @@ Partial Public Class CableCurrentForm
     End Sub
 
     Private Sub imgIz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgIz.Click
-        If LoadTypeComboBox.Text = "PVC" Then
+        If cmbIz.Text = "PVC" Then
             MsgBox("Kabely s izolací PVC:" & vbNewLine & vbNewLine & _
                     "CYKY, 1-CYKY, AYKY, 1-AYKY" & vbNewLine & vbNewLine & _
                     "Šnůry s izolací PVC:" & vbNewLine & vbNewLine & _
@@ -296,14 +296,14 @@ Partial Public Class CableCurrentForm
                     "Nejvyšší dovolená provozní teplota: 70 °C" & vbNewLine & _
                     "Nejvyšší dovolená teplota při přetížení: 120 °C", vbInformation, "PVC")
         End If
-        If LoadTypeComboBox.Text = "XLPE" Or LoadTypeComboBox.Text = "EPR" Then
+        If cmbIz.Text = "XLPE" Or cmbIz.Text = "EPR" Then
             MsgBox("Kabely s izolací XLPE (zesíťovaný polyetylén)" & vbNewLine & vbNewLine & _
                     "Kabely s izolací EPR (etylenpropylenová pryž)" & vbNewLine & vbNewLine & _
                     "Základní teplota okolního vzduchu: 30 °C" & vbNewLine & _
                     "Nejvyšší dovolená provozní teplota: 90 °C" & vbNewLine & _
                     "Nejvyšší dovolená teplota při přetížení: 120 (130) °C", vbInformation, "XLPE, EPR")
         End If
-        If LoadTypeComboBox.Text = "G" Then
+        If cmbIz.Text = "G" Then
             MsgBox("Kabely s izolací G (guma, pryž, kaučuk):" & vbNewLine & vbNewLine & _
                     "CGGU, CGAZ, CGEU, CGBG, CGNU, CGDU" & vbNewLine & vbNewLine & _
                     "Šňůry s izolací G (guma, pryž, kaučuk):" & vbNewLine & vbNewLine & _

@@ -69,7 +69,7 @@ Public Class CableCalculationTests
         Assert.Equal({0.87F, 0.95F, 0.96F}, Pojistky("95"))
         Assert.Equal({0.9F, 1.0F, 1.0F}, Pojistky("120"))
         ' Other insulation asks for the cable type: Yes gives 1, No gives 0.94 below 4 mm².
-        Vyber(F.LoadTypeComboBox, "XLPE", F.CrossSectionCombo, "2,5")
+        Vyber(F.cmbIz, "XLPE", F.CrossSectionCombo, "2,5")
         Assert.Equal({"Dotaz"}, Okna(AddressOf SetGroupingFactorG, ano:=True, ms:=0))
         Assert.Equal(1.0F, GroupingFactorG)
         Okna(AddressOf SetGroupingFactorG, ms:=0)
@@ -97,7 +97,7 @@ Public Class CableCalculationTests
         Vychozi()
         Vyber(F.cmbTO, "55")
         Assert.Equal("8", F.AllowableCurrentLabel.Text)
-        Okna(Sub() Klikni(F.CalculateButton))
+        Okna(Sub() Klikni(F.cmdVykon))
         Assert.Equal("Ir = 8,0 A", F.ResultLabel.Text)         ' (0.9 + 0.125) × 8 = 8.2 is cut to 8
     End Sub
 

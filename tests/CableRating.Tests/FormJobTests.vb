@@ -4,7 +4,7 @@ Public Class FormJobTests
     <Fact>
     Public Sub RubberInsulationAllowsOnlyMethodEAndCopper()
         Vychozi()
-        Assert.Equal({"Porzor"}, Vyber(F.LoadTypeComboBox, "G"))
+        Assert.Equal({"Porzor"}, Vyber(F.cmbIz, "G"))
         Assert.Equal("E", F.InstallMethodCombo.Text)
         Assert.Equal("7", F.txtUloz.Text)
         Assert.Equal({"Porzor"}, Vyber(F.cmbMat, "hliník"))
@@ -15,10 +15,10 @@ Public Class FormJobTests
     <Fact>
     Public Sub XlpeDisablesTheDeviceButtons()
         Vychozi()
-        Dim tlacitka As Button() = {F.cmdgG, F.cmdgF1, F.cmdgF, F.cmdE2733, F.cmdIJIT, F.cmdIJITM, F.CalculateButton}
-        Vyber(F.LoadTypeComboBox, "XLPE")
+        Dim tlacitka As Button() = {F.cmdgG, F.cmdgF1, F.cmdgF, F.cmdE2733, F.cmdIJIT, F.cmdIJITM, F.cmdVykon}
+        Vyber(F.cmbIz, "XLPE")
         Assert.All(tlacitka, Sub(b) Assert.False(b.Enabled))
-        Vyber(F.LoadTypeComboBox, "PVC")
+        Vyber(F.cmbIz, "PVC")
         Assert.All(tlacitka, Sub(b) Assert.True(b.Enabled))
     End Sub
 
@@ -62,7 +62,7 @@ Public Class FormJobTests
     <InlineData("cmdE2733", False, "In = 35 A", "(38,7 A)")>
     <InlineData("cmdIJIT", False, "In = 40 A", "(39,6 A)")>
     <InlineData("cmdIJITM", False, "Ir = 43,0 A", "")>
-    <InlineData("CalculateButton", False, "Ir = 38,7 A", "")>
+    <InlineData("cmdVykon", False, "Ir = 38,7 A", "")>
     Public Sub DeviceButtonRatesTheProtection(tlacitko As String, normalni As Boolean, vysledek As String, proud As String)
         Vychozi()
         Vyber(F.CrossSectionCombo, "10")
@@ -107,7 +107,7 @@ Public Class FormJobTests
                               Klikni(F.imgIz)
                               Klikni(F.imgZem)
                           End Sub))
-        Vyber(F.LoadTypeComboBox, "EPR")
+        Vyber(F.cmbIz, "EPR")
         Assert.Equal({"XLPE, EPR"}, Okna(Sub() Klikni(F.imgIz)))
     End Sub
 

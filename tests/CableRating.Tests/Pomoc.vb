@@ -60,7 +60,7 @@ Module Pomoc
 
     ''' <summary>The form's start values: A2, copper, PVC, 2 conductors, 1,5 mm², 30 °C, arrangement 1.</summary>
     Public Sub Vychozi()
-        Vyber(F.ArrangementCombo, "1", F.cmbPoč, "1", F.LoadTypeComboBox, "PVC", F.cmbMat, "měď",
+        Vyber(F.ArrangementCombo, "1", F.cmbPoč, "1", F.cmbIz, "PVC", F.cmbMat, "měď",
               F.InstallMethodCombo, "A2", F.cmbPZV, "2", F.CrossSectionCombo, "1,5", F.cmbTO, "30", F.cmbModpor, "0,7")
     End Sub
 End Module

@@ -27,12 +27,11 @@ Module CableCalculation
     Public CorrectionFactor
     Public PermissibleInput
     Public pubPJPTeplo As Single
-    Public GroupingFactorG As Single
-    Public GroupingFactorF1 As Single
-    Public GroupingFactorF As Single
-    Public MaterialFactor As Single
-    Public PowerFactor As Single
-    Public InstallationFactorKE2733 As Single
+    Public FuseFactorG As Single
+    Public FuseFactorF1 As Single
+    Public FuseFactorF As Single
+    Public PowerBreakerFactor As Single
+    Public FuseFactorE2733 As Single
     Public IjitFactorM As Single
     Public IjitFactor As Single
     Public Resistance As Single
@@ -585,7 +584,7 @@ L0:
 
     End Sub
 
-    Public Sub SetGroupingFactorG()
+    Public Sub SetFuseFactorG()
         'pokud mám druhý kroužek je koef 0,81 nebo 0,8
         'pokud mám první kroužek je koef 0,79 nebo 0,8
         On Error GoTo L0
@@ -597,29 +596,29 @@ L0:
         ' four cases to match.
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
-                GroupingFactorG = 0.79
+                FuseFactorG = 0.79
             Case "112"
-                GroupingFactorG = 0.81
+                FuseFactorG = 0.81
                 ' The multiplication converts the CrossSectionCombo text to a number. Non-numeric text raises
-                ' an error, shows the message and leaves GroupingFactorG as it was. The second
+                ' an error, shows the message and leaves FuseFactorG as it was. The second
                 ' test must come after the first so that above 100 the larger factor wins: 150
                 ' gives 0.9.
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 12 Then GroupingFactorG = 0.87
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorG = 0.9
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 12 Then FuseFactorG = 0.87
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then FuseFactorG = 0.9
             Case "211"
-                GroupingFactorG = 0.8
+                FuseFactorG = 0.8
             Case "212"
-                GroupingFactorG = 0.81
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 20 Then GroupingFactorG = 0.88
+                FuseFactorG = 0.81
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 20 Then FuseFactorG = 0.88
             Case Else
                 ' Yes gives 1 outright. No falls back to txtPR, which is a different control from
                 ' CrossSectionCombo, with 3.5 as the boundary.
                 If vbYes = MsgBox("CGAZ, CGBG, CGNU, CGDU, nebo CGEU - odpovězte ANO" & vbCr & "CGGU, CGSG, CGSU, CGTG, nebo CGTU - odpovězte NE" & vbCr & "(Výpočet neplatí pro CGLG)", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Dotaz") Then
-                    GroupingFactorG = 1
+                    FuseFactorG = 1
                 ElseIf CableCurrentForm.txtPR.Text * 1 < 3.5 Then
-                    GroupingFactorG = 0.94
+                    FuseFactorG = 0.94
                 Else
-                    GroupingFactorG = 1
+                    FuseFactorG = 1
                 End If
         End Select
         Exit Sub
@@ -628,7 +627,7 @@ L0:
 
     End Sub
 
-    Public Sub SetGroupingFactorF1()
+    Public Sub SetFuseFactorF1()
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
@@ -636,22 +635,22 @@ L0:
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
-                GroupingFactorF1 = 0.89
+                FuseFactorF1 = 0.89
             Case "112"
-                GroupingFactorF1 = 0.91
-                ' The order rule of SetGroupingFactorG applies here too: 120 first takes 0.95,
+                FuseFactorF1 = 0.91
+                ' The order rule of SetFuseFactorG applies here too: 120 first takes 0.95,
                 ' then 1.
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 30 Then GroupingFactorF1 = 0.95
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorF1 = 1
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 30 Then FuseFactorF1 = 0.95
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then FuseFactorF1 = 1
             Case "211"
-                GroupingFactorF1 = 0.9
+                FuseFactorF1 = 0.9
             Case "212"
-                GroupingFactorF1 = 0.91
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 40 Then GroupingFactorF1 = 0.95
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then GroupingFactorF1 = 1
+                FuseFactorF1 = 0.91
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 40 Then FuseFactorF1 = 0.95
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then FuseFactorF1 = 1
             Case Else
                 ' Any other combination, including empty boxes, counts as no reduction.
-                GroupingFactorF1 = 1
+                FuseFactorF1 = 1
         End Select
         Exit Sub
 L0:
@@ -659,7 +658,7 @@ L0:
 
     End Sub
 
-    Public Sub SetGroupingFactorF()
+    Public Sub SetFuseFactorF()
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
@@ -667,19 +666,19 @@ L0:
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
-                GroupingFactorF = 0.88
+                FuseFactorF = 0.88
             Case "112"
-                GroupingFactorF = 0.9
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 80 Then GroupingFactorF = 0.96
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then GroupingFactorF = 1
+                FuseFactorF = 0.9
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 80 Then FuseFactorF = 0.96
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 100 Then FuseFactorF = 1
             Case "211"
-                GroupingFactorF = 0.9
+                FuseFactorF = 0.9
             Case "212"
-                GroupingFactorF = 0.88
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 60 Then GroupingFactorF = 0.94
-                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then GroupingFactorF = 1
+                FuseFactorF = 0.88
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 60 Then FuseFactorF = 0.94
+                If CableCurrentForm.CrossSectionCombo.Text * 1 > 160 Then FuseFactorF = 1
             Case Else
-                GroupingFactorF = 1
+                FuseFactorF = 1
         End Select
         Exit Sub
 L0:
@@ -687,7 +686,7 @@ L0:
 
     End Sub
 
-    Public Sub SetInstallationFactor()
+    Public Sub SetFuseFactorE2733()
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
         Dim pomB As String = CableCurrentForm.txtIz.Text
@@ -695,16 +694,16 @@ L0:
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
-                InstallationFactorKE2733 = 0.92
+                FuseFactorE2733 = 0.92
             Case "112"
-                InstallationFactorKE2733 = 0.92
+                FuseFactorE2733 = 0.92
             Case "211"
-                InstallationFactorKE2733 = 0.92
+                FuseFactorE2733 = 0.92
             Case "212"
-                InstallationFactorKE2733 = 0.92
+                FuseFactorE2733 = 0.92
             Case Else
                 ' All four listed combinations share 0.92, and everything else gets 1.
-                InstallationFactorKE2733 = 1
+                FuseFactorE2733 = 1
         End Select
         Exit Sub
 L0:
@@ -712,7 +711,7 @@ L0:
 
     End Sub
 
-    Public Sub SetInstallationFactorZp()
+    Public Sub SetFuseFactorE2733Zp()
         'zpřesnění pro Iz >= 37A
         On Error GoTo L0
         Dim pomA As String = CableCurrentForm.txtMat.Text
@@ -721,20 +720,20 @@ L0:
 
         Select Case String.Concat(pomA, pomB, pomC)
             Case "111"
-                InstallationFactorKE2733 = 0.8
+                FuseFactorE2733 = 0.8
             Case "112"
-                InstallationFactorKE2733 = 0.8
+                FuseFactorE2733 = 0.8
             Case "211"
-                InstallationFactorKE2733 = 0.8
+                FuseFactorE2733 = 0.8
             Case "212"
-                InstallationFactorKE2733 = 0.8
+                FuseFactorE2733 = 0.8
             Case Else
-                InstallationFactorKE2733 = 0.87
+                FuseFactorE2733 = 0.87
         End Select
         ' The scaling follows the Select, so it applies to both branches: 0.8 becomes 0.9 and 0.87
         ' becomes about 0.979. The AllowableCurrentLabel text must be numeric, or the error path leaves the
         ' unscaled value in place.
-        If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 37 Then InstallationFactorKE2733 = InstallationFactorKE2733 * 1.125
+        If CableCurrentForm.AllowableCurrentLabel.Text * 1 >= 37 Then FuseFactorE2733 = FuseFactorE2733 * 1.125
         Exit Sub
 
 L0:
@@ -742,13 +741,13 @@ L0:
 
     End Sub
 
-    Public Sub SetMaterialFactor()
+    Public Sub SetIjitFactorM()
         On Error GoTo L0
         ' Exact text match, so "01" or " 1" falls through to 1.
-        If CableCurrentForm.txtPR.Text = "1" Then MaterialFactor = 0.7
-        If CableCurrentForm.txtPR.Text = "2" Then MaterialFactor = 0.7
-        If CableCurrentForm.txtPR.Text = "3" Then MaterialFactor = 0.8
-        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" Then MaterialFactor = 1
+        If CableCurrentForm.txtPR.Text = "1" Then IjitFactorM = 0.7
+        If CableCurrentForm.txtPR.Text = "2" Then IjitFactorM = 0.7
+        If CableCurrentForm.txtPR.Text = "3" Then IjitFactorM = 0.8
+        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" Then IjitFactorM = 1
 
         Exit Sub
 L0:
@@ -756,15 +755,15 @@ L0:
 
     End Sub
 
-    Public Sub SetPowerFactor()
+    Public Sub SetPowerBreakerFactor()
         On Error GoTo L0
         ' Codes 1 to 5 all give 0.9. Any other text, empty included, gives 1.
-        If CableCurrentForm.txtPR.Text = "1" Then PowerFactor = 0.9
-        If CableCurrentForm.txtPR.Text = "2" Then PowerFactor = 0.9
-        If CableCurrentForm.txtPR.Text = "3" Then PowerFactor = 0.9
-        If CableCurrentForm.txtPR.Text = "4" Then PowerFactor = 0.9
-        If CableCurrentForm.txtPR.Text = "5" Then PowerFactor = 0.9
-        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" AndAlso CableCurrentForm.txtPR.Text <> "4" AndAlso CableCurrentForm.txtPR.Text <> "5" Then PowerFactor = 1
+        If CableCurrentForm.txtPR.Text = "1" Then PowerBreakerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "2" Then PowerBreakerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "3" Then PowerBreakerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "4" Then PowerBreakerFactor = 0.9
+        If CableCurrentForm.txtPR.Text = "5" Then PowerBreakerFactor = 0.9
+        If CableCurrentForm.txtPR.Text <> "1" AndAlso CableCurrentForm.txtPR.Text <> "2" AndAlso CableCurrentForm.txtPR.Text <> "3" AndAlso CableCurrentForm.txtPR.Text <> "4" AndAlso CableCurrentForm.txtPR.Text <> "5" Then PowerBreakerFactor = 1
 
         Exit Sub
 L0:

@@ -27,21 +27,21 @@ Partial Public Class CableCurrentForm
             ResultLabel.Text = ""
             PowerInLabel.Visible = False
             PowerInLabel.Text = ""
-            ' Yes selects the normal factor (SetInstallationFactor) and No the delayed one
-            ' (SetInstallationFactorZp).
+            ' Yes selects the normal factor (SetFuseFactorE2733) and No the delayed one
+            ' (SetFuseFactorE2733Zp).
             Dim vysledek = MsgBox("Normální - odpovězte ANO" & vbNewLine & "Zpožděná - odpovězte NE", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Dotaz")
             If vysledek = MsgBoxResult.Yes Then
-                Call SetInstallationFactor()
+                Call SetFuseFactorE2733()
             Else
-                Call SetInstallationFactorZp()
+                Call SetFuseFactorE2733Zp()
             End If
             ' Multiplying by 1 turns the label text into a number at run time. Text that is not
             ' numeric raises an error, which the Catch below reports. At 17 A or less the factor
             ' is cut to 90 %, after it has just been set.
-            If 1 * AllowableCurrentLabel.Text <= 17 Then InstallationFactorKE2733 = InstallationFactorKE2733 * 0.9
+            If 1 * AllowableCurrentLabel.Text <= 17 Then FuseFactorE2733 = FuseFactorE2733 * 0.9
             Call PJPTeplo()
             'PermissibleInput sečíst a vypočítat
-            PermissibleInput = (InstallationFactorKE2733 + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            PermissibleInput = (FuseFactorE2733 + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             ' The result is capped at the allowable cable current, so the sum of factors can never
             ' raise it.
             If PermissibleInput > (1 * AllowableCurrentLabel.Text) Then PermissibleInput = AllowableCurrentLabel.Text
@@ -67,10 +67,10 @@ Partial Public Class CableCurrentForm
             ResultLabel.Text = ""
             PowerInLabel.Visible = False
             PowerInLabel.Text = ""
-            Call SetGroupingFactorF()
+            Call SetFuseFactorF()
             Call PJPTeplo()
             'PermissibleInput sečíst a vypočítat
-            PermissibleInput = (GroupingFactorF + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            PermissibleInput = (FuseFactorF + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             If PermissibleInput > (1 * AllowableCurrentLabel.Text) Then PermissibleInput = AllowableCurrentLabel.Text
             PermissibleInput = Format(Val(PermissibleInput), "0.0")
             PowerInLabel.Text = "(" & PermissibleInput & " A)"
@@ -91,13 +91,13 @@ Partial Public Class CableCurrentForm
             ResultLabel.Text = ""
             PowerInLabel.Visible = False
             PowerInLabel.Text = ""
-            Call SetGroupingFactorF1()
+            Call SetFuseFactorF1()
             Call PJPTeplo()
             ' For the gF1 fuse the cut is to 91 % at 17 A or less. It is applied after PJPTeplo,
             ' which is harmless because only the two factors' sum is used.
-            If 1 * AllowableCurrentLabel.Text <= 17 Then GroupingFactorF1 = GroupingFactorF1 * 0.91
+            If 1 * AllowableCurrentLabel.Text <= 17 Then FuseFactorF1 = FuseFactorF1 * 0.91
             'PermissibleInput sečíst a vypočítat
-            PermissibleInput = (GroupingFactorF1 + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            PermissibleInput = (FuseFactorF1 + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             If PermissibleInput > (1 * AllowableCurrentLabel.Text) Then PermissibleInput = AllowableCurrentLabel.Text
             PermissibleInput = Format(Val(PermissibleInput), "0.0")
             PowerInLabel.Text = "(" & PermissibleInput & " A)"
@@ -118,9 +118,9 @@ Partial Public Class CableCurrentForm
             ResultLabel.Text = ""
             PowerInLabel.Visible = False
             PowerInLabel.Text = ""
-            Call SetGroupingFactorG()
+            Call SetFuseFactorG()
             ' For the gG fuse the threshold is 18 A and the factor becomes 93 %.
-            If 1 * AllowableCurrentLabel.Text <= 18 Then GroupingFactorG = GroupingFactorG * 0.93
+            If 1 * AllowableCurrentLabel.Text <= 18 Then FuseFactorG = FuseFactorG * 0.93
             ' Insulation "G" takes its temperature factor from PJPTeploG; every other insulation
             ' uses PJPTeplo.
             If cmbIz.Text = "G" Then
@@ -129,7 +129,7 @@ Partial Public Class CableCurrentForm
                 Call PJPTeplo()
             End If
             'PermissibleInput sečíst a vypočítat
-            PermissibleInput = (GroupingFactorG + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            PermissibleInput = (FuseFactorG + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             If PermissibleInput > (1 * AllowableCurrentLabel.Text) Then PermissibleInput = AllowableCurrentLabel.Text
             PermissibleInput = Format(Val(PermissibleInput), "0.0")
             PowerInLabel.Text = "(" & PermissibleInput & " A)"
@@ -176,14 +176,14 @@ Partial Public Class CableCurrentForm
             PowerInLabel.Text = ""
             ' The motor starter branch shows the capped current itself as Ir. There is no Rada
             ' lookup, and PowerInLabel stays empty and hidden.
-            Call SetMaterialFactor()
+            Call SetIjitFactorM()
             If cmbIz.Text = "G" Then
                 Call PJPTeploG()
             Else
                 Call PJPTeplo()
             End If
             'PermissibleInput sečíst a vypočítat
-            PermissibleInput = (MaterialFactor + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            PermissibleInput = (IjitFactorM + pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             If PermissibleInput > (1 * AllowableCurrentLabel.Text) Then PermissibleInput = AllowableCurrentLabel.Text
             PermissibleInput = Format(Val(PermissibleInput), "0.0")
             ResultLabel.Text = "Ir = " & PermissibleInput & " A"

@@ -13,7 +13,7 @@ Partial Public Class CableCurrentForm
             PowerInLabel.Visible = False
             PowerInLabel.Text = ""
 
-            Call CableCalculation.SetPowerFactor()
+            Call CableCalculation.SetPowerBreakerFactor()
             If cmbIz.Text = "G" Then
                 Call CableCalculation.PJPTeploG()
             Else
@@ -22,7 +22,7 @@ Partial Public Class CableCurrentForm
             ' Multiplying by 1 turns the label text into a number; non-numeric text throws and is
             ' reported by the Catch. pubPJPTeplo is an offset from the 30 °C reference (0 there),
             ' so it is added: at 40 °C (0.9 + 0.05) * 20 = 19.
-            CableCalculation.PermissibleInput = (CableCalculation.PowerFactor + CableCalculation.pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
+            CableCalculation.PermissibleInput = (CableCalculation.PowerBreakerFactor + CableCalculation.pubPJPTeplo) * (1 * AllowableCurrentLabel.Text)
             ' The result never exceeds the allowable current, so (1 + 0.1) * 20 = 22 is cut to 20.
             If CableCalculation.PermissibleInput > 1 * AllowableCurrentLabel.Text Then
                 CableCalculation.PermissibleInput = AllowableCurrentLabel.Text

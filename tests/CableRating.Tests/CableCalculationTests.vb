@@ -60,7 +60,7 @@ Public Class CableCalculationTests
     End Sub
 
     <Fact>
-    Public Sub FuseGroupingFactorsStepWithTheCrossSection()
+    Public Sub FuseFactorsStepWithTheCrossSection()
         Vychozi()
         Vyber(F.cmbPZV, "3")
         Assert.Equal({0.81F, 0.91F, 0.9F}, Pojistky("10"))
@@ -70,23 +70,23 @@ Public Class CableCalculationTests
         Assert.Equal({0.9F, 1.0F, 1.0F}, Pojistky("120"))
         ' Other insulation asks for the cable type: Yes gives 1, No gives 0.94 below 4 mm².
         Vyber(F.cmbIz, "XLPE", F.CrossSectionCombo, "2,5")
-        Assert.Equal({"Dotaz"}, Okna(AddressOf SetGroupingFactorG, ano:=True, ms:=0))
-        Assert.Equal(1.0F, GroupingFactorG)
-        Okna(AddressOf SetGroupingFactorG, ms:=0)
-        Assert.Equal(0.94F, GroupingFactorG)
+        Assert.Equal({"Dotaz"}, Okna(AddressOf SetFuseFactorG, ano:=True, ms:=0))
+        Assert.Equal(1.0F, FuseFactorG)
+        Okna(AddressOf SetFuseFactorG, ms:=0)
+        Assert.Equal(0.94F, FuseFactorG)
     End Sub
 
     <Fact>
     Public Sub DeviceFactorsRiseAtTheirCurrentThresholds()
         Vychozi()
         F.AllowableCurrentLabel.Text = "36"
-        SetInstallationFactorZp()
+        SetFuseFactorE2733Zp()
         SetIjitFactor()
-        Assert.Equal(0.8F, InstallationFactorKE2733)
+        Assert.Equal(0.8F, FuseFactorE2733)
         Assert.Equal(0.92F, IjitFactor)
         F.AllowableCurrentLabel.Text = "37"
-        SetInstallationFactorZp()
-        Assert.Equal(0.9, InstallationFactorKE2733, 5)
+        SetFuseFactorE2733Zp()
+        Assert.Equal(0.9, FuseFactorE2733, 5)
         F.AllowableCurrentLabel.Text = "50"
         SetIjitFactor()
         Assert.Equal(0.97F, IjitFactor)
@@ -123,9 +123,9 @@ Public Class CableCalculationTests
 
     Private Function Pojistky(prurez As String) As Single()
         Vyber(F.CrossSectionCombo, prurez)
-        SetGroupingFactorG()
-        SetGroupingFactorF1()
-        SetGroupingFactorF()
-        Return {GroupingFactorG, GroupingFactorF1, GroupingFactorF}
+        SetFuseFactorG()
+        SetFuseFactorF1()
+        SetFuseFactorF()
+        Return {FuseFactorG, FuseFactorF1, FuseFactorF}
     End Function
 End Class

@@ -253,7 +253,7 @@ L0:
         On Error GoTo L0
         ' Same joining rule as Usporadani, row code followed by column code: "3" and "7" give "37"
         ' and 0.82. Every row is 1 at column 5, so the table is normalised there.
-        Select Case CStr(CurrentValue & CurrentValueSuffix)
+        Select Case CurrentValue & CurrentValueSuffix
 
             Case "11"
                 CorrectionFactor = 1.22
@@ -329,7 +329,7 @@ L0:
         On Error GoTo L0
         ' Only rows 1 and 2 exist here, so a row 3 key falls into Case Else and leaves the
         ' previous factor. Both rows reach 1 at column 3.
-        Select Case CStr(CurrentValue & CurrentValueSuffix)
+        Select Case CurrentValue & CurrentValueSuffix
 
             Case "11"
                 CorrectionFactor = 1.1
@@ -588,13 +588,10 @@ L0:
         'pokud mám druhý kroužek je koef 0,81 nebo 0,8
         'pokud mám první kroužek je koef 0,79 nebo 0,8
         On Error GoTo L0
-        Dim pomA As String = CableCurrentForm.txtMat.Text
-        Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
         ' The key is the three text boxes joined, so each must hold a single character for the
         ' four cases to match.
-        Select Case String.Concat(pomA, pomB, pomC)
+        Select Case CableCurrentForm.txtMat.Text & CableCurrentForm.txtIz.Text & CableCurrentForm.txtPZV.Text
             Case "111"
                 FuseFactorG = 0.79
             Case "112"
@@ -629,11 +626,8 @@ L0:
 
     Public Sub SetFuseFactorF1()
         On Error GoTo L0
-        Dim pomA As String = CableCurrentForm.txtMat.Text
-        Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
-        Select Case String.Concat(pomA, pomB, pomC)
+        Select Case CableCurrentForm.txtMat.Text & CableCurrentForm.txtIz.Text & CableCurrentForm.txtPZV.Text
             Case "111"
                 FuseFactorF1 = 0.89
             Case "112"
@@ -660,11 +654,8 @@ L0:
 
     Public Sub SetFuseFactorF()
         On Error GoTo L0
-        Dim pomA As String = CableCurrentForm.txtMat.Text
-        Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
-        Select Case String.Concat(pomA, pomB, pomC)
+        Select Case CableCurrentForm.txtMat.Text & CableCurrentForm.txtIz.Text & CableCurrentForm.txtPZV.Text
             Case "111"
                 FuseFactorF = 0.88
             Case "112"
@@ -688,11 +679,8 @@ L0:
 
     Public Sub SetFuseFactorE2733()
         On Error GoTo L0
-        Dim pomA As String = CableCurrentForm.txtMat.Text
-        Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
-        Select Case String.Concat(pomA, pomB, pomC)
+        Select Case CableCurrentForm.txtMat.Text & CableCurrentForm.txtIz.Text & CableCurrentForm.txtPZV.Text
             Case "111"
                 FuseFactorE2733 = 0.92
             Case "112"
@@ -714,11 +702,8 @@ L0:
     Public Sub SetFuseFactorE2733Zp()
         'zpřesnění pro Iz >= 37A
         On Error GoTo L0
-        Dim pomA As String = CableCurrentForm.txtMat.Text
-        Dim pomB As String = CableCurrentForm.txtIz.Text
-        Dim pomC As String = CableCurrentForm.txtPZV.Text
 
-        Select Case String.Concat(pomA, pomB, pomC)
+        Select Case CableCurrentForm.txtMat.Text & CableCurrentForm.txtIz.Text & CableCurrentForm.txtPZV.Text
             Case "111"
                 FuseFactorE2733 = 0.8
             Case "112"

@@ -84,5 +84,4 @@ Public Partial Class CableCurrentForm
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents mnuLicence As ToolStripMenuItem
     Friend WithEvents mnuZavri As ToolStripMenuItem
-    Private ctrl As Control
 End Class

@@ -292,7 +292,6 @@ Chyba:
             Dim MOPOR, Pistky As String
             Dim ConsString As String = ""
             Dim UspText As String = ""
-            Pistky = ""
             If ArrangementCombo.Text = "1" Then
                 UspText = " (svazek ve vzduchu, na povrchu, zapuštěný nebo uzavřený)"
             End If
@@ -339,7 +338,6 @@ Chyba:
             Else
                 MOPOR = ""
             End If
-            ' Pistky is still empty at this point, so its last term adds only a newline.
             Pistky = "Uložení: " & InstallMethodCombo.Text & MOPOR & vbNewLine & _
                 "Materiál jader: " & cmbMat.Text & vbNewLine & _
                 "Izolace pláště: " & cmbIz.Text & vbNewLine & _
@@ -349,7 +347,7 @@ Chyba:
                 "Uspořádání: " & ArrangementCombo.Text & UspText & vbNewLine & _
                 "Počet seskupených kabelů: " & cmbPoč.Text & vbNewLine & vbNewLine & _
                 "Dovolený proud: " & AllowableCurrentLabel.Text & " A" & vbNewLine & vbNewLine & ConsString & vbNewLine & _
-                Pistky & vbNewLine
+                vbNewLine
             Clipboard.Clear()
             Clipboard.SetText(Pistky)
             ' TimSchr hides the clipboard icon again on its first tick.

@@ -6,7 +6,7 @@ Partial Public Class CableCurrentForm
     ''' multiplied by the grouping and air-temperature factors.
     ''' </summary>
     Private Sub VypoctiA()             '------------------------------------ Oddělovač -------------------------------------
-        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKPo As Single, sngKu As Single, sngCInt As Single
+        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKu As Single, sngCInt As Single
         Dim sngCNap As Single, sngIzpr As Single
 
         Try
@@ -172,7 +172,7 @@ Partial Public Class CableCurrentForm
     Private Sub VypoctiB()
         ' Computes the allowable current for method B. B1 has its own table, and every other text
         ' uses the second one. Grouping and air-temperature factors are applied afterwards.
-        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKPo As Single, sngKu As Single, sngCInt As Single
+        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKu As Single, sngCInt As Single
         Dim sngCNap As Single, sngIzpr As Single
 
         Try
@@ -280,7 +280,7 @@ Partial Public Class CableCurrentForm
     Private Sub VypoctiC()
         ' Computes the allowable current for method C. The table is chosen by the txtPR threshold,
         ' not by the method combo text.
-        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKPo As Single, sngKu As Single, sngCInt As Single
+        Dim intIz As Integer, strKat As String, sngKat As Single, sngK As Single, sngKu As Single, sngCInt As Single
         Dim sngCNap As Single, sngIzpr As Single
 
         Try
